@@ -11,6 +11,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()>
     Public Class bloodbank_confirmbagdamagemarking_aspx
         Inherits Global.BloodBank_ConfirmBagDamageMarking
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
         Private Shared __stringResource As Object
@@ -117,9 +118,9 @@ Namespace ASP
             parameterContainer.Controls(3).RenderControl(writer)
             parameterContainer.Controls(4).RenderControl(writer)
             parameterContainer.Controls(5).RenderControl(writer)
-            Me.WriteUTF8ResourceString(writer, 0, 15964, True)
+            Me.WriteUTF8ResourceString(writer, 794, 5412, True)
             writer.Write(HttpUtility.JavaScriptStringEncode(Request("EditVal")))
-            Me.WriteUTF8ResourceString(writer, 15964, 2186, True)
+            Me.WriteUTF8ResourceString(writer, 6267, 3347, True)
         End Sub
 
         <DebuggerNonUserCode()>
@@ -157,7 +158,7 @@ Namespace ASP
         Private Sub __BuildControlUpdPanel2Content(container As Control)
             Dim photo As HtmlImage
             Dim parser As IParserAccessor = container
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18150, 285, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(10390, 116, True))
             photo = __BuildControlimgPhoto()
             parser.AddParsedSubObject(photo)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            </div>" & vbCrLf & "                                        "))
@@ -427,31 +428,31 @@ Namespace ASP
             Dim bloodGroupText, componentText, bloodVolumeText, baggedTimeText, expiryTimeText As HtmlInputText
             Dim damagedCheck As CheckBox
             Dim parser As IParserAccessor = container
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(18435, 1720, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(10119, 174, True))
             photoPanel = __BuildControlUpdPanel2()
             parser.AddParsedSubObject(photoPanel)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20155, 756, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(11026, 197, True))
             bagNoText = __BuildControltxtBagNo()
             parser.AddParsedSubObject(bagNoText)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                            "))
             bagNoHidden = __BuildControlhidBagNo()
             parser.AddParsedSubObject(bagNoHidden)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(20911, 447, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(11547, 202, True))
             bloodGroupText = __BuildControltxtBloodGroup()
             parser.AddParsedSubObject(bloodGroupText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(21358, 445, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(11974, 185, True))
             componentText = __BuildControltxtComponent()
             parser.AddParsedSubObject(componentText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(21803, 558, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12383, 188, True))
             bloodVolumeText = __BuildControltxtBloodVolume()
             parser.AddParsedSubObject(bloodVolumeText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(22361, 447, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(12798, 187, True))
             baggedTimeText = __BuildControltxtBaggedTime()
             parser.AddParsedSubObject(baggedTimeText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(22808, 447, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(13210, 187, True))
             expiryTimeText = __BuildControltxtExpiryTime()
             parser.AddParsedSubObject(expiryTimeText)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(23255, 794, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(13622, 88, True))
             damagedCheck = __BuildControlChkDamaged()
             parser.AddParsedSubObject(damagedCheck)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                                    </td>" & vbCrLf & "                                                                    <td>" & vbCrLf & "                                                                        "))
@@ -460,10 +461,10 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                                                    </td>" & vbCrLf & "                                                                    <td>" & vbCrLf & "                                                                        "))
             expiredCheck = __BuildControlchkExpired()
             parser.AddParsedSubObject(expiredCheck)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(24049, 773, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(14478, 88, True))
             remarksArea = __BuildControltxtRemarks()
             parser.AddParsedSubObject(remarksArea)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(24822, 875, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(14780, 124, True))
             saveButton = __BuildControlbtnRegistration()
             parser.AddParsedSubObject(saveButton)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    "))
@@ -534,7 +535,7 @@ Namespace ASP
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "<!DOCTYPE html PUBLIC ""-//W3C//DTD XHTML 1.0 Transitional//EN"" ""http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd"">" & vbCrLf & "<html xmlns=""http://www.w3.org/1999/xhtml"">" & vbCrLf))
             head = __BuildControlHead1()
             parser.AddParsedSubObject(head)
-            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(25697, 458, True))
+            parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(9621, 12, True))
             titleDiv = __BuildControldivPatientTitle()
             parser.AddParsedSubObject(titleDiv)
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
