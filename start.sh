@@ -12,7 +12,7 @@ fi
 if ! su postgres -c "psql -tAc \"SELECT 1 FROM pg_database WHERE datname = 'bloodbank'\"" | grep -q 1; then
     su postgres -c "createdb -O bloodbank bloodbank"
 fi
-PGPASSWORD=bloodbank psql -q -h 127.0.0.1 -U bloodbank -d bloodbank -f src/App_Data/schema.sql
+PGPASSWORD=bloodbank PGOPTIONS="-c client_min_messages=warning" psql -q -h 127.0.0.1 -U bloodbank -d bloodbank -f src/App_Data/schema.sql
 
 pkill -f "fastcgi-mono-server4.exe /applications=/:$PWD/src/" || true
 nginx -p "$PWD/" -c nginx.conf -s stop 2>/dev/null || true
