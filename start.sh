@@ -14,7 +14,7 @@ if ! su postgres -c "psql -tAc \"SELECT 1 FROM pg_database WHERE datname = 'bloo
 fi
 PGPASSWORD=bloodbank PGOPTIONS="-c client_min_messages=warning" psql -q -h 127.0.0.1 -U bloodbank -d bloodbank -f src/App_Data/schema.sql
 
-pkill -f "fastcgi-mono-server4.exe /applications=/:$PWD/src/" || true
+pkill -f "fastcgi-mono-server4.exe .*/socket=tcp:127.0.0.1:9000" || true
 nginx -p "$PWD/" -c nginx.conf -s stop 2>/dev/null || true
 nohup fastcgi-mono-server4 /applications=/:"$PWD/src/" /socket=tcp:127.0.0.1:9000 >/tmp/bloodbank-fastcgi.log 2>&1 &
 nginx -p "$PWD/" -c nginx.conf

@@ -82,13 +82,26 @@ Public Class ConfirmBagDamageMarkingTests
         If otherHospital Then Assert.Equal("|", Mark(bagNo))
     End Sub
 
-    <Fact>
-    Public Sub OpeningWithoutABagNumberRendersEmptyAndLogsTheError()
+    ' What the request adds to the site's error log.
+    Private Shared Function LoggedBy(ByVal url As String, ByRef page As String) As String
         Dim logFile As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src/App_Data/ErrorLog.txt"))
         Dim before As Long = If(IO.File.Exists(logFile), New IO.FileInfo(logFile).Length, 0)
-        Dim page As String = New WebClient().DownloadString(PageUrl)
+        page = New WebClient().DownloadString(url)
+        Return IO.File.ReadAllText(logFile).Substring(CInt(before))
+    End Function
+
+    <Fact>
+    Public Sub OpeningWithoutABagNumberRendersEmptyAndLogsTheError()
+        Dim page As String = Nothing
+        Assert.Contains("Method : InitializeData", LoggedBy(PageUrl, page))
         Assert.Contains("name=""txtBloodGroup"" id=""txtBloodGroup"" type=""text"" disabled=""disabled"" placeholder=""Blood Group"" style=""width: 90%;color:Navy;"" autocomplete=""off"" maxlength=""100"" class=""NewText Mandatory"" />", page)
-        Assert.Contains("Method : InitializeData", IO.File.ReadAllText(logFile).Substring(CInt(before)))
+    End Sub
+
+    <Fact>
+    Public Sub AScriptErrorReportIsLogged()
+        Dim page As String = Nothing
+        Dim entry As String = LoggedBy("http://127.0.0.1:8080/ErrorLogFile/SaveErrorLogFile.aspx?PageName=ConfirmBagDamageMarking.aspx&ErrorLine=42&ErrorMessage=ShowSuccess%20is%20not%20defined&Type=JS", page)
+        Assert.Contains("ConfirmBagDamageMarking.aspx | JS | Line : 42 , Message : ShowSuccess is not defined", entry)
     End Sub
 
 End Class

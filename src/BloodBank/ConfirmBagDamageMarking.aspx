@@ -38,6 +38,7 @@ background-image: linear-gradient(top, rgb(180, 199, 219) 0%, rgb(180, 199, 219)
   </style>
      
     <script src="../jquery/Jquery-latest.js" type="text/javascript"></script>
+    <script src="../js/BloodBank.js" type="text/javascript"></script>
 
     <script src="../jquery/select2.min.js" type="text/javascript"></script>
    

@@ -1,0 +1,1 @@
+<%@ Page Language="VB" AutoEventWireup="false" CodeFile="SaveErrorLogFile.aspx.vb" Inherits="ErrorLogFile_SaveErrorLogFile" %>
