@@ -228,7 +228,6 @@ background-image: linear-gradient(top, rgb(180, 199, 219) 0%, rgb(180, 199, 219)
       $(function () {
 
           $('#chkExpired').change(function () {
-              document.getElementById('chkExpired').checked = false;
               document.getElementById('chkUnuseful').checked = false;
               document.getElementById('ChkDamaged').checked = false;
 
@@ -253,7 +252,6 @@ background-image: linear-gradient(top, rgb(180, 199, 219) 0%, rgb(180, 199, 219)
           });
 
           $('#chkUnuseful').change(function () {
-              document.getElementById('chkUnuseful').checked = false;
               document.getElementById('chkExpired').checked = false;
               document.getElementById('ChkDamaged').checked = false;
 
@@ -279,7 +277,6 @@ background-image: linear-gradient(top, rgb(180, 199, 219) 0%, rgb(180, 199, 219)
           });
 
           $('#ChkDamaged').change(function () {
-              document.getElementById('ChkDamaged').checked = false;
               document.getElementById('chkUnuseful').checked = false;
               document.getElementById('chkExpired').checked = false;
 

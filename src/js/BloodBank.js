@@ -7,9 +7,12 @@ function ShowSuccess() {
     alert("Saved successfully");
 }
 
-// Turns the text of the matched fields to capitals as it is typed.
+// Turns the text of the matched fields to capitals as it is typed; bound by id on the document, so that it
+// still holds after an UpdatePanel renders the field anew.
 jQuery.fn.uppercase = function () {
-    return this.on("input", function () {
-        this.value = this.value.toUpperCase();
+    return this.each(function () {
+        jQuery(document).on("input", "#" + this.id, function () {
+            this.value = this.value.toUpperCase();
+        });
     });
 };
