@@ -1,6 +1,5 @@
 ' Build tool: wraps a page's .aspx, byte for byte, as the Win32 string resource (type 0xEBB, id 101)
 ' that the page's compiled class reads, in a .res file for the compiler's Win32Resource.
-Imports System.IO
 
 Module Program
 
