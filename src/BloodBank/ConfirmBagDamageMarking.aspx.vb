@@ -23,7 +23,7 @@ Partial Public Class BloodBank_ConfirmBagDamageMarking
 
         Try
 
-            ' A missing BagNo makes Trim throw; the catch logs it and the fields stay blank.
+            ' A missing BagNo makes Trim throw; the catch logs and shows it, and Save is disabled.
             hidBagNo.Value = Request("BagNo").Trim()
             txtBagNo.Value = hidBagNo.Value.Trim()
 
@@ -45,6 +45,8 @@ Partial Public Class BloodBank_ConfirmBagDamageMarking
 
         Catch ex As Exception
 
+            RunScript("ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');", True)
+            btnRegistration.Disabled = True
             Dim objGenFun As New GenFunction
             objGenFun.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
 
@@ -110,7 +112,7 @@ Partial Public Class BloodBank_ConfirmBagDamageMarking
 
         Catch ex As Exception
 
-            RunScript("ShowError('Error','" & ex.Message & "');")
+            RunScript("ShowError('Error','" & HttpUtility.JavaScriptStringEncode(ex.Message) & "');")
             Dim objGenErr As New GenFunction
             objGenErr.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
 
